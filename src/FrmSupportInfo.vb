@@ -66,8 +66,8 @@ Public Class FrmSupportInfo
             BtnMailHelpdesk.FlatStyle = FlatStyle.Flat
             BtnMailHelpdesk.Enabled = False
             BtnMailHelpdesk.Visible = False
-            PicMove.Height = BtnITSupport.Height
-            PicMove.Location = New Point(PicMove.Location.X, BtnITSupport.Location.Y)
+            PicMove.Height = BtnMailHelpdesk.Height
+            PicMove.Location = New Point(PicMove.Location.X, BtnMailHelpdesk.Location.Y)
             PicMove.Image = My.Resources.MailingList1
         End If
 
@@ -162,6 +162,38 @@ Public Class FrmSupportInfo
 
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Creates the ping boxes on its first call, then fills the four ping boxes from
+    ''' BackupPingStatusV15.dat, the machine information lines, and the expanded size.
+    ''' </summary>
+    Private Sub UpdateSupportData()
+        Dim Index As Short
+        Dim IPs As List(Of String)
+
+        If PingStatusMailinglist(0) Is Nothing Then
+            For Index = 0 To 30
+                PingStatus(Index) = New TextBox With {.Visible = False}
+                PingIP(Index) = New TextBox With {.Visible = False}
+            Next
+            For Index = 0 To 3
+                PingStatusMailinglist(Index) = New TextBox With {.ReadOnly = True, .Width = BtnPingStatus.Width,
+                    .Location = New Point(BtnPingStatus.Left, BtnPingStatus.Bottom + Index * 20)}
+                Controls.Add(PingStatusMailinglist(Index))
+            Next
+        End If
+
+        IPs = FetchPingStatusIP()
+        If IPs IsNot Nothing Then
+            For Index = 0 To 3
+                PingStatusMailinglist(Index).Text = IPs(Index)
+            Next
+        End If
+
+        TxtMachineInformation.Lines = DriveInfos.GetMiscData.ToArray
+
+        Size = New Size(160 * TooltipDPI, 372 * TooltipDPIY)
     End Sub
 
     Private Sub PingStatusSearch()
@@ -292,9 +324,25 @@ RestartPing:
     End Function
 
     ''' <summary>
+    ''' Starts Outlook's command line with a new mail, since a mailto: link cannot carry the
+    ''' attachment. Returns False only when starting it throws.
+    ''' </summary>
+    Public Function OpenEmailWithAttachment(ByVal EmailAddress As String, ByVal Subject As String, ByVal Body As String, ByVal Attachment As String)
+
+        Dim OpenEmailFunc As Boolean = True
+        Try
+            Shell("outlook.exe /c ipm.note /m """ & EmailAddress & "&subject=" & Subject & "&body=" & Body & """ /a """ & Attachment & """", AppWinStyle.NormalFocus, False)
+        Catch
+            OpenEmailFunc = False
+        End Try
+        Return OpenEmailFunc
+
+    End Function
+
+    ''' <summary>
     ''' Timeout is fixed at 2000 ms; any exception yields False.
     ''' </summary>
-    Public Function Ping(ByVal IP As String, ByVal Latency As Short)
+    Public Function PingAddress(ByVal IP As String, Optional ByVal Latency As Short = 0)
         Dim PingResult As Boolean = False
         Try
             PingResult = My.Computer.Network.Ping(IP, 2000)

@@ -276,7 +276,7 @@ Public Class SystemInfo
         writeFile.WriteLine(String.Empty)
         writeFile.WriteLine("----------PC Info----------")
         'PC Name
-        writeFile.WriteLine("PC Name: " + stuff(3))
+        writeFile.WriteLine("PC Name: " + stuff(2))
         'Date
         writeFile.WriteLine("Date: " + stuff(2))
         'domain
