@@ -30,7 +30,7 @@ Public Class ReportTests
 
         File.WriteAllText("mounts", "")
         panel.BtnGenerateRepport.PerformClick()
-        Assert.Contains("Shelldrive:" & vbCrLf & "Drive" & vbCrLf & vbCrLf, File.ReadAllText(HelpDeskFileName).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        Assert.Equal({"Shelldrive:", "Drive", ""}, File.ReadAllLines(HelpDeskFileName).SkipWhile(Function(line) line <> "Shelldrive:").Take(3))
         panel.Hide()
     End Sub
 
