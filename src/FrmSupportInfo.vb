@@ -44,6 +44,7 @@ Public Class FrmSupportInfo
             TooltipDPI = 1
             TooltipDPIY = 1
         End If
+        graphicsObj.Dispose()
 
         BtnMachineInformation.BackColor = Color.LightBlue
         ' Any other index leaves the location set by the designer resources.
@@ -74,6 +75,7 @@ Public Class FrmSupportInfo
         PingThreading = New Thread(New ThreadStart(AddressOf PingThread))
 
         PingThreading.Name = "Pingthread"
+        PingThreading.IsBackground = True
         PingThreading.Start()
 
         TopMost = False
@@ -224,7 +226,12 @@ Public Class FrmSupportInfo
         Dim GrayIndex As Object
 
         While 2
-            BtnPingStatus.BackColor = Color.LightBlue
+            ' The panel's controls are reached through its UI thread; once its window is gone
+            ' Invoke throws and the pass goes on, as the boxes' own Try blocks do.
+            Try
+                Invoke(Sub() BtnPingStatus.BackColor = Color.LightBlue)
+            Catch except As Exception
+            End Try
             Thread.Sleep(2500)
 RestartPing:
             While 2
@@ -237,7 +244,10 @@ RestartPing:
 
                     Dim PingStatusSingle As Object
 
-                    BtnPingStatus.BackColor = Color.Honeydew
+                    Try
+                        Invoke(Sub() BtnPingStatus.BackColor = Color.Honeydew)
+                    Catch except As Exception
+                    End Try
 
                     ' Grey every box first so a box skipped this pass (hidden or empty) does not
                     ' keep a colour from an earlier pass.
@@ -245,7 +255,7 @@ RestartPing:
 
                         ' Each box has its own Try, so one failing box does not stop the others.
                         Try
-                            PingStatusMailinglist(GrayIndex).BackColor = Color.LightGray
+                            Invoke(Sub() PingStatusMailinglist(GrayIndex).BackColor = Color.LightGray)
                         Catch except As Exception
                         End Try
 
@@ -261,17 +271,17 @@ RestartPing:
                         End If
 
                         Try
-                            If PingStatusMailinglist(Index).Visible And Timer1Info = False And PingStatusMailinglist(Index).Text <> String.Empty Then
+                            If Invoke(Function() PingStatusMailinglist(Index).Visible And Timer1Info = False And PingStatusMailinglist(Index).Text <> String.Empty) Then
                                 PingStatusSingle = False
                                 Try
-                                    PingStatusSingle = PingAddress(PingStatusMailinglist(Index).Text)
+                                    PingStatusSingle = PingAddress(Invoke(Function() PingStatusMailinglist(Index).Text))
                                     If PingStatusSingle = True Then
-                                        PingStatusMailinglist(Index).BackColor = Color.LightGreen
+                                        Invoke(Sub() PingStatusMailinglist(Index).BackColor = Color.LightGreen)
                                     Else
-                                        PingStatusMailinglist(Index).BackColor = Color.Orange
+                                        Invoke(Sub() PingStatusMailinglist(Index).BackColor = Color.Orange)
                                     End If
                                 Catch except As Exception
-                                    PingStatusMailinglist(Index).BackColor = Color.Orange
+                                    Invoke(Sub() PingStatusMailinglist(Index).BackColor = Color.Orange)
                                     Continue For
                                 End Try
 
@@ -286,7 +296,7 @@ RestartPing:
 
                     For GrayIndex = 0 To 3
                         Try
-                            PingStatusMailinglist(GrayIndex).BackColor = Color.LightGray
+                            Invoke(Sub() PingStatusMailinglist(GrayIndex).BackColor = Color.LightGray)
                         Catch except As Exception
 
                         End Try
@@ -369,25 +379,28 @@ RestartPing:
         ' already off, so the callers leave it off afterwards.
         If Timer1.Enabled = False Then
             StopThreadPingMainList = True
+        Else
+            StopThreadPingMainList = False
         End If
 
         Timer1.Enabled = False
 
         Dim writer As New StreamWriter(HelpDeskFileName)
         ' Relative name, resolved against the current working directory. If the file has fewer
-        ' than 17 lines, blank lines are written for the rest.
-        Dim MyPCInfoFile As New StreamReader("MyPCInfo1.dat")
+        ' than 17 lines, blank lines are written for the rest; if it is missing, none.
+        Dim MyPCInfoFile As StreamReader = Nothing
 
         writer.WriteLine("Timestamp:" & Now)
 
 
         Try
+            MyPCInfoFile = New StreamReader("MyPCInfo1.dat")
             For Index = 1 To 17
                 writer.WriteLine(MyPCInfoFile.ReadLine)
             Next
         Catch
         End Try
-        MyPCInfoFile.Close()
+        MyPCInfoFile?.Close()
 
         writer.WriteLine("Harddrives:")
 
@@ -499,21 +512,21 @@ RestartPing:
                     If PingStatus = False And Index = 1 Then
                         writer.WriteLine(PingMessage & IPs(Index))
                         If Form1.SecondaryDNSTextBox.Text <> String.Empty Then
-                            writer.WriteLine("Primary DNS: " & Form1.SecondaryDNSTextBox.Text)
+                            writer.WriteLine("Secondary DNS: " & Form1.SecondaryDNSTextBox.Text)
                         End If
                     End If
 
                     If PingStatus = False And Index = 2 Then
                         writer.WriteLine(PingMessage & IPs(Index))
                         If Form1.SMTPTextBox.Text <> String.Empty Then
-                            writer.WriteLine("Primary DNS: " & Form1.SMTPTextBox.Text)
+                            writer.WriteLine("SMTP: " & Form1.SMTPTextBox.Text)
                         End If
                     End If
 
                     If PingStatus = False And Index = 3 Then
                         writer.WriteLine(PingMessage & IPs(Index))
                         If Form1.PingDescription4TextBox.Text <> String.Empty Then
-                            writer.WriteLine("Primary DNS: " & Form1.PingDescription4TextBox.Text)
+                            writer.WriteLine("Description: " & Form1.PingDescription4TextBox.Text)
                         End If
                     End If
 

@@ -54,13 +54,13 @@ Public Class SystemInfo
         Dim netDriveInfo As New List(Of String)()
         Dim types = "Netwrok Drive"
         Try
-            ' DriveType 2 selects removable disks.
-            Dim wdQuery = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_LogicalDisk WHERE DriveType = 2")
+            ' DriveType 4 selects network drives.
+            Dim wdQuery = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_LogicalDisk WHERE DriveType = 4")
             For Each query As ManagementObject In wdQuery.Get()
-                total = "Size: " + query("Size") + " "
+                total = "Size: " & query("Size") & " "
                 total += query("DeviceID")
                 stuff = query("VolumeDirty")
-                If stuff = True Then types = "Removable Media"
+                If stuff = True Then types = "Removable Media" Else types = "Netwrok Drive"
                 total += " Type: " + types
                 netDriveInfo.Add(total)
             Next
@@ -94,14 +94,14 @@ Public Class SystemInfo
 
             For Each query As ManagementObject In wdQuery.Get()
                 stuff.Add("Graphics Card: " + query("VideoProcessor"))
-                stuff.Add("Printer Make and Model: " + query("DeviceID"))
-                stuff.Add("Screen Resolution: " + query("CurrentHorizontalResolution"))
+                stuff.Add("Graphics Card ID: " + query("DeviceID"))
+                stuff.Add("Screen Resolution: " & query("CurrentHorizontalResolution"))
             Next
             wdQuery = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_Processor")
             For Each query As ManagementObject In wdQuery.Get()
                 stuff.Add("Processor Type: " + query("Name"))
                 stuff.Add("Processor Make: " + query("Manufacturer"))
-                stuff.Add("Processor Speed (GHz): " + query("MaxClockSpeed"))
+                stuff.Add("Processor Speed (MHz): " & query("MaxClockSpeed"))
             Next
         Catch ex As ManagementException
         End Try
@@ -115,7 +115,7 @@ Public Class SystemInfo
 
             For Each query As ManagementObject In wdQuery.Get()
                 Stuff.Add("Printer Make and Model: " + query("DeviceID"))
-                Stuff.Add("Printer Default: " + query("Default"))
+                Stuff.Add("Printer Default: " & query("Default"))
                 Stuff.Add("Printer Type: " + query("Type"))
             Next
         Catch ex As ManagementException
@@ -127,7 +127,7 @@ Public Class SystemInfo
         Dim infoShel As New List(Of String)
         Dim counter As Short = 0
         ' Wait is True, so the batch finishes before its output file is read.
-        Shell("cmd.exe /c C:\'Program Files'\PelvoLia\mountDriveInfo.bat", vbHide, True)
+        Shell("cmd.exe /c ""C:\Program Files\PelvoLia\mountDriveInfo.bat""", vbHide, True)
         ' The reader is opened outside the Try, so a missing file raises to the caller.
         Dim readFile As New IO.StreamReader("c:\PelvoLia\Utils\readme.txt")
         Dim loops As Short = 0
@@ -157,7 +157,7 @@ Public Class SystemInfo
         drives = IO.DriveInfo.GetDrives()
         For Each drive In drives
             ' Drive types are compared by name, in upper case.
-            If drive.DriveType.ToString().ToUpper() <> "FLOPPY" Then
+            If drive.DriveType.ToString().ToUpper() <> "REMOVABLE" Then
                 harddiskFree = "Drive Name: " + drive.Name
                 ' Drives that are not ready are still listed, but by name only. Reading their free
                 ' space would throw. Free space here is rounded to whole GB.
@@ -244,7 +244,7 @@ Public Class SystemInfo
         Info.Add("Logged in User: " + My.User.Name)
         Info.Add(String.Empty)
         ' TickCount is in milliseconds. For example, 7200000 / 1000 / 60 / 60 = 2 hours.
-        Info.Add("Processor Make: " & Math.Round(((Environment.TickCount / 1000 / 60 / 60))) & " Hours")
+        Info.Add("Uptime: " & Math.Round(((Environment.TickCount / 1000 / 60 / 60))) & " Hours")
         Info.Add(String.Empty)
         Info.Add("----------IP info----------")
 
@@ -278,7 +278,7 @@ Public Class SystemInfo
         'PC Name
         writeFile.WriteLine("PC Name: " + stuff(2))
         'Date
-        writeFile.WriteLine("Date: " + stuff(2))
+        writeFile.WriteLine("Date: " & Now)
         'domain
         writeFile.WriteLine("Domain: " + stuff(1))
         'OS

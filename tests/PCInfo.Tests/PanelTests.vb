@@ -11,6 +11,9 @@ Public Class PanelTests
         Assert.False(panel.BtnMailHelpdesk.Visible)
         Assert.Equal(New Rectangle(130, 24, 30, 23), panel.PicMove.Bounds)
         Assert.Equal(New Point(Screen.PrimaryScreen.WorkingArea.Width - 160, 1), panel.Location)
+        ' The ping thread must not keep the program running once its panel is closed.
+        Dim pingThread = GetType(FrmSupportInfo).GetField("PingThreading", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(panel)
+        Assert.True(DirectCast(pingThread, Threading.Thread).IsBackground)
         panel.Hide()
     End Sub
 
@@ -61,15 +64,20 @@ Public Class PanelTests
     <Fact>
     Public Sub PingThreadColoursBoxesWhileExpandedAndGreysThemCollapsed()
         Dim panel = OpenPanel()
+        ' As under a debugger: the ping thread must reach the panel's controls through the UI thread.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Dim lines = File.ReadAllLines(BackupPingStatusV15FileName)
+        lines(16) = "nohost.invalid"
+        File.WriteAllLines(BackupPingStatusV15FileName, lines)
         panel.BtnITSupport.PerformClick()
         Dim boxes = panel.Controls.OfType(Of TextBox).Where(Function(box) box.Top >= panel.BtnPingStatus.Bottom).ToArray()
-        boxes(1).Text = "nohost.invalid"
 
         Assert.True(WaitFor(Function() boxes(0).BackColor = Color.LightGreen AndAlso boxes(1).BackColor = Color.Orange, 12))
 
         panel.BtnITSupport.PerformClick()
         Assert.True(WaitFor(Function() boxes(0).BackColor = Color.LightGray AndAlso boxes(1).BackColor = Color.LightGray, 12))
         panel.Hide()
+        Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 
     <Fact>

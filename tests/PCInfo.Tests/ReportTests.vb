@@ -24,13 +24,18 @@ Public Class ReportTests
         Dim drives As List(Of String) = DriveInfos.GetLocalDrives()
         Assert.Equal({"Harddrives:"}.Concat(drives).Concat({"", "Shelldrive:", "Drive MNTP", "Drive MNTQ", "", "Printer:"}), report.Skip(18).Take(drives.Count + 7))
         Dim ipLines As List(Of String) = DriveInfos.getIPNICData()
-        Assert.Equal({"IP-Adress:"}.Concat(ipLines.Skip(1)).Concat({"", "PingIP:", "Ping succesful: 127.0.0.1", "Ping failed: nohost.invalid", "Primary DNS: Backup DNS"}),
+        Assert.Equal({"IP-Adress:"}.Concat(ipLines.Skip(1)).Concat({"", "PingIP:", "Ping succesful: 127.0.0.1", "Ping failed: nohost.invalid", "Secondary DNS: Backup DNS"}),
                      report.SkipWhile(Function(line) line <> "IP-Adress:").Take(ipLines.Count + 5))
         Assert.Equal("Generate Repport", panel.BtnGenerateRepport.Text)
 
         File.WriteAllText("mounts", "")
         panel.BtnGenerateRepport.PerformClick()
         Assert.Equal({"Shelldrive:", "Drive", ""}, File.ReadAllLines(HelpDeskFileName).SkipWhile(Function(line) line <> "Shelldrive:").Take(3))
+
+        File.Delete("MyPCInfo1.dat")
+        panel.BtnGenerateRepport.PerformClick()
+        Assert.Equal("Harddrives:", File.ReadAllLines(HelpDeskFileName)(1))
+        Assert.True(panel.BtnGenerateRepport.Enabled)
         panel.Hide()
     End Sub
 

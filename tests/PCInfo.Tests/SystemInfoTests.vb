@@ -17,10 +17,11 @@ Public Class SystemInfoTests
     End Sub
 
     <Fact>
-    Public Sub GetNetworkDriveInfoListsRemovableDisks()
+    Public Sub GetNetworkDriveInfoListsNetworkDrives()
         UseRepository("[Win32_LogicalDisk]", "DeviceID=C:", "DriveType=3", "Size=500",
-                      "[Win32_LogicalDisk]", "DeviceID=G:", "DriveType=2", "Size=100", "VolumeDirty=False",
-                      "[Win32_LogicalDisk]", "DeviceID=E:", "DriveType=2", "Size=2000", "VolumeDirty=True")
+                      "[Win32_LogicalDisk]", "DeviceID=G:", "DriveType=4", "Size=100", "VolumeDirty=False",
+                      "[Win32_LogicalDisk]", "DeviceID=D:", "DriveType=2", "Size=300", "VolumeDirty=False",
+                      "[Win32_LogicalDisk]", "DeviceID=E:", "DriveType=4", "Size=2000", "VolumeDirty=True")
 
         Assert.Equal({"Size: 100 G: Type: Netwrok Drive", "Size: 2000 E: Type: Removable Media"}, New SystemInfo().GetNetworkDriveInfo())
     End Sub
@@ -37,8 +38,8 @@ Public Class SystemInfoTests
         UseRepository("[Win32_Processor]", "Name=Example CPU", "Manufacturer=Example", "MaxClockSpeed=3000",
                       "[Win32_VideoController]", "VideoProcessor=Example GPU", "DeviceID=VideoController1", "CurrentHorizontalResolution=1920")
 
-        Assert.Equal({"Graphics Card: Example GPU", "Printer Make and Model: VideoController1", "Screen Resolution: 1920",
-                      "Processor Type: Example CPU", "Processor Make: Example", "Processor Speed (GHz): 3000"}, New SystemInfo().MiscInfo())
+        Assert.Equal({"Graphics Card: Example GPU", "Graphics Card ID: VideoController1", "Screen Resolution: 1920",
+                      "Processor Type: Example CPU", "Processor Make: Example", "Processor Speed (MHz): 3000"}, New SystemInfo().MiscInfo())
     End Sub
 
     <Fact>
@@ -98,10 +99,11 @@ Public Class SystemInfoTests
 
         Dim lines = File.ReadAllLines("C:/PelvoLia/Utils/FenteTo.txt")
         Assert.Equal({"", "----------PC Info----------", "PC Name: " & Environment.MachineName}, lines.Take(3))
+        Assert.InRange(Date.Parse(lines(3).Substring("Date: ".Length)), Now.AddMinutes(-1), Now)
         Assert.Contains("Domain: " & data(1), lines)
         Assert.Contains("OS: " & data(0), lines)
-        Assert.Equal({"Graphics Card: Example GPU", "Printer Make and Model: VideoController1", "Screen Resolution: 1920",
-                      "Processor Type: Example Process", "Processor Make: Example Process", "Processor Speed (GHz): 3000",
+        Assert.Equal({"Graphics Card: Example GPU", "Graphics Card ID: VideoController1", "Screen Resolution: 1920",
+                      "Processor Type: Example Process", "Processor Make: Example Process", "Processor Speed (MHz): 3000",
                       "", "----------Ram Info----------", "RAM (GB): 8 GB", "RAM (GB): 4 GB"}, lines.Skip(7))
     End Sub
 

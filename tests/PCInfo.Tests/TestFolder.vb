@@ -30,6 +30,7 @@ Module TestFolder
         Dim deadline = DateTime.Now.AddSeconds(seconds)
         Do Until condition() OrElse DateTime.Now > deadline
             Threading.Thread.Sleep(200)
+            Application.DoEvents()
         Loop
         Return condition()
     End Function
