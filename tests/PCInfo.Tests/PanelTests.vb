@@ -66,9 +66,7 @@ Public Class PanelTests
         Dim panel = OpenPanel()
         ' As under a debugger: the ping thread must reach the panel's controls through the UI thread.
         Control.CheckForIllegalCrossThreadCalls = True
-        Dim lines = File.ReadAllLines(BackupPingStatusV15FileName)
-        lines(16) = "nohost.invalid"
-        File.WriteAllLines(BackupPingStatusV15FileName, lines)
+        UseUnansweredSecondPingTarget()
         panel.BtnITSupport.PerformClick()
         Dim boxes = panel.Controls.OfType(Of TextBox).Where(Function(box) box.Top >= panel.BtnPingStatus.Bottom).ToArray()
 

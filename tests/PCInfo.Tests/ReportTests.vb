@@ -2,9 +2,7 @@ Public Class ReportTests
 
     Private Shared Function OpenPanelWithPingTargets() As FrmSupportInfo
         Dim panel = OpenPanel()
-        Dim lines = File.ReadAllLines(BackupPingStatusV15FileName)
-        lines(16) = "nohost.invalid"
-        File.WriteAllLines(BackupPingStatusV15FileName, lines)
+        UseUnansweredSecondPingTarget()
         File.WriteAllLines("MyPCInfo1.dat", {"PC Name: test"})
         PCInfo.My.Forms.Form1.SecondaryDNSTextBox.Text = "Backup DNS"
         Return panel

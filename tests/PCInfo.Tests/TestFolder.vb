@@ -22,6 +22,13 @@ Module TestFolder
         Return panel
     End Function
 
+    ''' <summary>Line 17 of the ping file is the second ping address.</summary>
+    Sub UseUnansweredSecondPingTarget()
+        Dim lines = File.ReadAllLines(BackupPingStatusV15FileName)
+        lines(16) = "nohost.invalid"
+        File.WriteAllLines(BackupPingStatusV15FileName, lines)
+    End Sub
+
     Sub Raise(panel As FrmSupportInfo, handler As String, e As EventArgs)
         GetType(FrmSupportInfo).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(panel, {Nothing, e})
     End Sub
