@@ -1,29 +1,22 @@
 Imports System.Management
-Imports System.Environment
 Imports System.Drawing.Printing
-Imports System.IO.Ports
-Imports Microsoft.Win32
-Imports System.Object
-Imports System.Data.DataRow
 Imports System.Net
-Imports System.Threading.Thread
 
 ''' <summary>
 ''' Each Get method returns its lines as a List(Of String) but is declared without a type. A
 ''' ManagementException ends the query, and the caller still receives the lines gathered so far.
 ''' </summary>
 Public Class SystemInfo
-    Dim t As Threading.Thread
 
     Public Function GetDriveInfo()
         Dim info = String.Empty
-        Dim stufff = New List(Of String)()
+        Dim localDrives = New List(Of String)()
         Dim volName As String = String.Empty
 
         Try
             ' DriveType 3 selects local fixed disks.
-            Dim driveQUery = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_LogicalDisk WHERE DriveType = 3")
-            For Each query As ManagementObject In driveQUery.Get()
+            Dim driveQuery = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_LogicalDisk WHERE DriveType = 3")
+            For Each query As ManagementObject In driveQuery.Get()
                 volName = query("VolumeName")
                 Dim harddiskFree As String
                 ' Drives with an empty volume name are listed. Names containing a backslash are
@@ -34,23 +27,23 @@ Public Class SystemInfo
                     ' giving "50 GB" (rounded to 2 places).
                     harddiskFree = Math.Round((query("FreeSpace") / 1024 / 1024 / 1024), 2).ToString() + " GB"
                     info += " Free Space: " + harddiskFree
-                    stufff.Add(info)
+                    localDrives.Add(info)
                 ElseIf volName.Contains("\") Then
                 Else
                     info = "Drive: " + query("DeviceID")
                     harddiskFree = Math.Round((query("FreeSpace") / 1024 / 1024 / 1024), 2).ToString() + " GB"
                     info += " Free Space: " + harddiskFree
-                    stufff.Add(info)
+                    localDrives.Add(info)
                 End If
                 info = String.Empty
             Next
         Catch err As ManagementException
         End Try
-        Return stufff
+        Return localDrives
     End Function
     Public Function GetNetworkDriveInfo()
         Dim total As String
-        Dim stuff As Boolean
+        Dim volumeDirty As Boolean
         Dim netDriveInfo As New List(Of String)()
         Dim types = "Netwrok Drive"
         Try
@@ -59,8 +52,8 @@ Public Class SystemInfo
             For Each query As ManagementObject In wdQuery.Get()
                 total = "Size: " & query("Size") & " "
                 total += query("DeviceID")
-                stuff = query("VolumeDirty")
-                If stuff = True Then types = "Removable Media" Else types = "Netwrok Drive"
+                volumeDirty = query("VolumeDirty")
+                If volumeDirty = True Then types = "Removable Media" Else types = "Netwrok Drive"
                 total += " Type: " + types
                 netDriveInfo.Add(total)
             Next
@@ -124,8 +117,7 @@ Public Class SystemInfo
     End Function
 
     Public Function GetShellDriveinfo()
-        Dim infoShel As New List(Of String)
-        Dim counter As Short = 0
+        Dim shellDrives As New List(Of String)
         ' Wait is True, so the batch finishes before its output file is read.
         Shell("cmd.exe /c ""C:\Program Files\PelvoLia\mountDriveInfo.bat""", vbHide, True)
         ' The reader is opened outside the Try, so a missing file raises to the caller.
@@ -138,8 +130,7 @@ Public Class SystemInfo
             Do
                 tmp = readFile.ReadLine()
                 If tmp.Contains("NETWORKDRVINFO") Then
-                    infoShel.Add(tmp)
-                    counter += 1
+                    shellDrives.Add(tmp)
                 End If
                 loops += 1
             Loop Until loops > 30
@@ -147,7 +138,7 @@ Public Class SystemInfo
 
         End Try
         readFile.Close()
-        Return infoShel
+        Return shellDrives
     End Function
     Public Function GetLocalDrives()
         Dim drives As IO.DriveInfo()
@@ -169,16 +160,16 @@ Public Class SystemInfo
         Return infoDrive
     End Function
     Public Function GetPrintersInstalled()
-        Dim ProtersInstalled = New List(Of String)
+        Dim PrintersInstalled = New List(Of String)
         For Each Printer As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
-            ProtersInstalled.Add("Printer Name: " + Printer)
+            PrintersInstalled.Add("Printer Name: " + Printer)
         Next
-        Return ProtersInstalled
+        Return PrintersInstalled
     End Function
     Public Function GetData() As List(Of String)
         Dim Info = New List(Of String)()
         ' An empty host name makes GetHostAddresses return this machine's own addresses.
-        Dim hostname = Dns.GetHostAddresses(String.Empty)
+        Dim addresses = Dns.GetHostAddresses(String.Empty)
 
         ' Keep this order. Index 0 is the OS, 1 the domain, 2 the computer name, 3 the user, and 4
         ' onward the IPs. CreateInitialStaticDataFile reads these by position.
@@ -194,8 +185,8 @@ Public Class SystemInfo
         Catch ex As Exception
             Info.Add(My.User.Name)
         End Try
-        If hostname.Count > 0 Then
-            For Each IP As IPAddress In hostname
+        If addresses.Count > 0 Then
+            For Each IP As IPAddress In addresses
                 ' This skips IPv6 (any text with ":"), loopback, 0.x and 172-prefixed addresses,
                 ' so only the remaining IPv4 addresses are listed.
                 If IP.ToString().Contains("NETWORKDRVINFO") _
@@ -212,12 +203,12 @@ Public Class SystemInfo
     End Function
     Public Function getIPNICData()
         Dim Info = New List(Of String)()
-        Dim hostname = Dns.GetHostAddresses(String.Empty)
+        Dim addresses = Dns.GetHostAddresses(String.Empty)
 
         ' The first entry is always blank, so any addresses start at index 1.
         Info.Add(String.Empty)
-        If hostname.Count > 0 Then
-            For Each IP As IPAddress In hostname
+        If addresses.Count > 0 Then
+            For Each IP As IPAddress In addresses
                 If IP.ToString().Contains("NETWORKDRVINFO") _
                   Or IP.ToString().StartsWith("0") _
                   Or IP.ToString().StartsWith("172") _
@@ -232,7 +223,7 @@ Public Class SystemInfo
     End Function
     Public Function GetMiscData()
         Dim Info = New List(Of String)()
-        Dim hostname = Dns.GetHostAddresses(String.Empty)
+        Dim addresses = Dns.GetHostAddresses(String.Empty)
 
         Info.Add("OS: " + My.Computer.Info.OSFullName)
         If Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().DomainName = String.Empty Or Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().DomainName = "lan.example" Then
@@ -248,8 +239,8 @@ Public Class SystemInfo
         Info.Add(String.Empty)
         Info.Add("----------IP info----------")
 
-        If hostname.Count > 0 Then
-            For Each IP As IPAddress In hostname
+        If addresses.Count > 0 Then
+            For Each IP As IPAddress In addresses
                 If IP.ToString().Contains("NETWORKDRVINFO") _
                   Or IP.ToString().StartsWith("0") _
                   Or IP.ToString().StartsWith("172") _
@@ -264,8 +255,6 @@ Public Class SystemInfo
     End Function
     Public Sub CreateInitialStaticDataFile()
 
-
-        Dim hostname = Dns.GetHostAddresses(String.Empty)
         ' The file is overwritten, not appended. The folder must already exist.
         Dim writeFile As New IO.StreamWriter("C:\PelvoLia\Utils\FenteTo.txt")
 
@@ -293,7 +282,7 @@ Public Class SystemInfo
             writeFile.WriteLine(stuff(0))
             writeFile.WriteLine(stuff(1))
             writeFile.WriteLine(stuff(2))
-            Dim temp
+            Dim temp As String
             ' Remove(31) throws on a line too short to cut. The Catch then drops all the remaining
             ' CPU lines.
             temp = stuff(3).Remove(31)
@@ -317,7 +306,7 @@ Public Class SystemInfo
         stuff = GetRamInfo()
         ' This writes up to 21 module lines. Indices past the list's end throw, and each is
         ' skipped on its own.
-        For i As Object = 0 To 20
+        For i As Integer = 0 To 20
             Try
                 writeFile.WriteLine(stuff(i))
             Catch ex As Exception
