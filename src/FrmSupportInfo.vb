@@ -8,7 +8,6 @@ Public Class FrmSupportInfo
     Dim PingIP(30) As TextBox
     Dim PingStatusMailinglist(3) As TextBox
     Public EnableDisableTimer As Boolean = False
-    Dim Move As Boolean = False
     Dim StopThreadPing As Boolean = False
     Dim StopThreadPingMainList As Boolean = False
     Dim Timer1Info As Boolean = False
@@ -23,9 +22,7 @@ Public Class FrmSupportInfo
 
     Private Sub FrmSupportInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim CheckClose As Boolean = False
-
-        If CheckClose = True Or Form1.SettingsShowInTaskbarForSupportToolStripMenuItem.Checked = True Then
+        If Form1.SettingsShowInTaskbarForSupportToolStripMenuItem.Checked = True Then
             ShowInTaskbar = True
         Else
             ShowInTaskbar = False
@@ -38,7 +35,7 @@ Public Class FrmSupportInfo
         ScaledHeight = graphicsObj.DpiY
         ' At 96 dpi both factors are forced to 1, since this formula alone would give about 1.083
         ' there. At 120 dpi it gives 1.333 for width and 1.25 for height.
-        TooltipDPI = (ScaledHeight + -88) / 96 + 1
+        TooltipDPI = (ScaledHeight - 88) / 96 + 1
         TooltipDPIY = (ScaledHeight - 96) / 96 + 1
         If graphicsObj.DpiY = 96 Then
             TooltipDPI = 1
@@ -91,13 +88,12 @@ Public Class FrmSupportInfo
     Private Function FetchPingStatusIP() As List(Of String)
 
         Try
-            Dim Index As Object
-            Dim SrcString As String
+            Dim Index As Integer
             Dim SubStr As New List(Of String)
             Dim sr = New StreamReader(BackupPingStatusV15FileName)
 
             For Index = 0 To 14
-                SrcString = sr.ReadLine
+                sr.ReadLine()
             Next
 
             For Index = 0 To 3
@@ -222,10 +218,10 @@ Public Class FrmSupportInfo
     ''' </summary>
     Public Sub PingThread()
 
-        Dim Index As Object
-        Dim GrayIndex As Object
+        Dim Index As Integer
+        Dim GrayIndex As Integer
 
-        While 2
+        While True
             ' The panel's controls are reached through its UI thread; once its window is gone
             ' Invoke throws and the pass goes on, as the boxes' own Try blocks do.
             Try
@@ -234,7 +230,7 @@ Public Class FrmSupportInfo
             End Try
             Thread.Sleep(2500)
 RestartPing:
-            While 2
+            While True
 
                 Thread.Sleep(2500)
 
@@ -242,7 +238,7 @@ RestartPing:
 
                 If EnableDisableTimer = False Then
 
-                    Dim PingStatusSingle As Object
+                    Dim PingStatusSingle As Boolean
 
                     Try
                         Invoke(Sub() BtnPingStatus.BackColor = Color.Honeydew)
@@ -365,7 +361,6 @@ RestartPing:
     Public Sub FetchDataForHelpdeskFile()
 
         Dim Index As Short = 0
-        Dim BarIndex As Short = 0
         Dim ShellDriveFound As Boolean = False
         Dim GetDriveInfo As List(Of String)
         Dim IPs As List(Of String)
@@ -578,7 +573,6 @@ RestartPing:
             NewLocation.X = Location.X + (e.X - MovementSourceX)
             NewLocation.Y = Location.Y + (e.Y - MovementSourceY)
             Location = NewLocation
-            NewLocation = Nothing
         End If
 
     End Sub
