@@ -13,8 +13,8 @@ Public Class FrmSupportInfo
     Dim Timer1Info As Boolean = False
     Dim TimerBoxItem As Short = 0
     Dim VisibleBoxes As Boolean = True
-    Dim TooltipDPI As Object
-    Dim TooltipDPIY As Object
+    Dim DpiScaleX As Object
+    Dim DpiScaleY As Object
     Dim MovementAllowed As Boolean = False
     Dim MovementSourceX As Short
     Dim MovementSourceY As Short
@@ -35,11 +35,11 @@ Public Class FrmSupportInfo
         ScaledHeight = graphicsObj.DpiY
         ' At 96 dpi both factors are forced to 1, since this formula alone would give about 1.083
         ' there. At 120 dpi it gives 1.333 for width and 1.25 for height.
-        TooltipDPI = (ScaledHeight - 88) / 96 + 1
-        TooltipDPIY = (ScaledHeight - 96) / 96 + 1
+        DpiScaleX = (ScaledHeight - 88) / 96 + 1
+        DpiScaleY = (ScaledHeight - 96) / 96 + 1
         If graphicsObj.DpiY = 96 Then
-            TooltipDPI = 1
-            TooltipDPIY = 1
+            DpiScaleX = 1
+            DpiScaleY = 1
         End If
         graphicsObj.Dispose()
 
@@ -81,7 +81,7 @@ Public Class FrmSupportInfo
         EnableDisableTimer = True
 
         ' Collapsed size scaled by the dpi factors: at 120 dpi, 160 x 47 becomes about 213 x 59.
-        Size = New Size(160 * TooltipDPI, 47 * TooltipDPIY)
+        Size = New Size(160 * DpiScaleX, 47 * DpiScaleY)
 
     End Sub
 
@@ -89,7 +89,7 @@ Public Class FrmSupportInfo
 
         Try
             Dim Index As Integer
-            Dim SubStr As New List(Of String)
+            Dim Addresses As New List(Of String)
             Dim sr = New StreamReader(BackupPingStatusV15FileName)
 
             For Index = 0 To 14
@@ -97,13 +97,13 @@ Public Class FrmSupportInfo
             Next
 
             For Index = 0 To 3
-                SubStr.Add(sr.ReadLine)
+                Addresses.Add(sr.ReadLine)
             Next
 
 
             sr.Close()
 
-            Return SubStr
+            Return Addresses
 
         Catch
 
@@ -129,7 +129,7 @@ Public Class FrmSupportInfo
             TimerBoxItem += 1
             If TimerBoxItem = (Convert.ToInt64(Form1.Label12.Text) * 6) Then
                 TimerBoxItem = 0
-                PingStatusSearch()
+                CollapsePanel()
             End If
         End If
     End Sub
@@ -151,7 +151,7 @@ Public Class FrmSupportInfo
             Timer1.Enabled = False
             EnableDisableTimer = True
 
-            Size = New Size(160 * TooltipDPI, 48 * TooltipDPIY) 'klein beginformaat
+            Size = New Size(160 * DpiScaleX, 48 * DpiScaleY) 'klein beginformaat
 
             For Index = 0 To 27
                 PingStatus(Index).Visible = False
@@ -191,14 +191,14 @@ Public Class FrmSupportInfo
 
         TxtMachineInformation.Lines = DriveInfos.GetMiscData.ToArray
 
-        Size = New Size(160 * TooltipDPI, 372 * TooltipDPIY)
+        Size = New Size(160 * DpiScaleX, 372 * DpiScaleY)
     End Sub
 
-    Private Sub PingStatusSearch()
+    Private Sub CollapsePanel()
 
         Timer1.Enabled = False
         EnableDisableTimer = True
-        Size = New Size(160 * TooltipDPI, 48 * TooltipDPIY) 'smallest possible size
+        Size = New Size(160 * DpiScaleX, 48 * DpiScaleY) 'smallest possible size
 
         Dim Index As Integer
 
